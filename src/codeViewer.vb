@@ -107,6 +107,11 @@ Public Class codeViewer
     End Sub
 
     Private Sub TextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop
+        ' A drop that carries files appends their text, as a drop on the form does.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            codeViewer_DragDrop(sender, e)
+            Exit Sub
+        End If
         ' The dropped text is taken as a script name. For example, "intro" resolves to
         ' currdir\Scripts\intro.sc. If that file is missing, ReadAllText throws.
         Dim file As String = e.Data.GetData(DataFormats.Text).ToString()
@@ -125,6 +130,15 @@ Public Class codeViewer
         Dim selectedfile As String = OpenFileDialog1.FileName
         ' Every insertion reuses the variable name pic1.
         TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "pic1 = image.load(" & selectedfile & ")"
+    End Sub
+
+    Private Sub AddSoundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSoundToolStripMenuItem.Click
+        ' As with Add Image, cancelling the dialog adds nothing.
+        Dim soundDialog As New OpenFileDialog
+        soundDialog.Title = "Add Sound"
+        If soundDialog.ShowDialog() = DialogResult.OK Then
+            TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "sound1 = sound.load(" & soundDialog.FileName & ")"
+        End If
     End Sub
 
     Private Sub TextBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter

@@ -33,7 +33,7 @@ Public Class compiler
                 Dim FolderTo As String = My.Computer.FileSystem.SpecialDirectories.Temp + "\LUA Programs\"
                 Dim Folder As DirectoryInfo = New DirectoryInfo(ListBox1.Items(i))
                 Directory.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.Temp + "\LUA Programs\" + Folder.Name)
-                CopyFiles(folderFrom, FolderTo)
+                CopyFiles(folderFrom, FolderTo + Folder.Name)
             Else
                 If File.Exists(ListBox1.Items(i)) Then
                     ' Overwrite is on, so a later item with the same file name replaces an earlier

@@ -30,6 +30,8 @@ Public Class debugger
             Dim debugger As String = myStreamReader.ReadLine
             TextBox1.Text = TextBox1.Text + "Started luaplayer on " + myprocess.StartTime + tenter
             TextBox1.Text = TextBox1.Text + debugger + tenter
+            ' ExitTime throws until the player has exited.
+            myprocess.WaitForExit()
             TextBox1.Text = TextBox1.Text + "luaplayer ended on " + myprocess.ExitTime + tenter
         Catch ex As Exception
             ' Failures are shown in the output box rather than raised.
