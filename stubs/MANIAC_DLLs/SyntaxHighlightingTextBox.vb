@@ -71,6 +71,7 @@ Namespace SyntaxHighlightingTextBox
             Dim selLength As Integer = SelectionLength
             ColourRange(0, text.Length, ForeColor)
             For Each descriptor As HighlightDescriptor In HighlightDescriptors
+                If String.IsNullOrEmpty(descriptor.Token) Then Continue For
                 Dim comparison As StringComparison = StringComparison.OrdinalIgnoreCase
                 Select Case descriptor.DescriptorRecognition
                     Case DescriptorRecognition.CaseSensitive
@@ -78,7 +79,6 @@ Namespace SyntaxHighlightingTextBox
                     Case DescriptorRecognition.Word, DescriptorRecognition.Symbol
                         If CaseSensitive Then comparison = StringComparison.Ordinal
                 End Select
-                If String.IsNullOrEmpty(descriptor.Token) Then Continue For
                 Dim start As Integer = text.IndexOf(descriptor.Token, comparison)
                 While start >= 0
                     Dim finish As Integer = start + descriptor.Token.Length
