@@ -17,7 +17,7 @@ Public Class notepad
         ' keyword next to a comma, dot, minus or plus can still match.
         TextBox1.Seperators.Add(CChar(" "))
         TextBox1.Seperators.Add(CChar("\"))
-        TextBox1.Seperators.Add(CChar("\"))
+        TextBox1.Seperators.Add(CChar(vbTab))
         TextBox1.Seperators.Add(CChar(","c))
         TextBox1.Seperators.Add(CChar("."c))
         TextBox1.Seperators.Add(CChar("-"c))

@@ -34,7 +34,7 @@ Public Class codeViewer
         ' math.floor is still highlighted.
         TextBox1.Seperators.Add(Chr(32))               '(space)
         TextBox1.Seperators.Add(Chr(92))               '(\)
-        TextBox1.Seperators.Add(Chr(92))               '(\)
+        TextBox1.Seperators.Add(Chr(9))                '(tab)
         TextBox1.Seperators.Add(Chr(44))               '(,)
         TextBox1.Seperators.Add(Chr(46))               '(.)
         TextBox1.Seperators.Add(Chr(45))               '(-)
@@ -94,8 +94,8 @@ Public Class codeViewer
         TextBox1.HighlightDescriptors.Add(New HighlightDescriptor(":close", Color.LightSkyBlue, TextBox3.Font, DescriptorType.Single, DescriptorRecognition.Word, True))
         TextBox1.HighlightDescriptors.Add(New HighlightDescriptor("do", Color.LightSkyBlue, TextBox3.Font, DescriptorType.Single, DescriptorRecognition.Word, True))
         ' A line comment opened by -- is coloured up to the closing delimiter given here, which is
-        ' the eight-space string.
-        TextBox1.HighlightDescriptors.Add(New HighlightDescriptor("--", "        ", Color.DarkGreen, TextBox3.Font, DescriptorType.Pair, DescriptorRecognition.Symbol, False))   'Starts commentary in line
+        ' the end of the line.
+        TextBox1.HighlightDescriptors.Add(New HighlightDescriptor("--", vbLf, Color.DarkGreen, TextBox3.Font, DescriptorType.Pair, DescriptorRecognition.Symbol, False))   'Starts commentary in line
 
         ' FileOpen is read only here, so callers must set it before the form loads. If it is
         ' empty, the editor starts blank.
@@ -103,6 +103,7 @@ Public Class codeViewer
         Else
             ' A missing or unreadable path throws here, and nothing in Load catches it.
             TextBox1.Text = System.IO.File.ReadAllText(FileOpen)
+            Me.Text = Me.Text.Replace("* ", "")
         End If
     End Sub
 
@@ -113,10 +114,11 @@ Public Class codeViewer
             Exit Sub
         End If
         ' The dropped text is taken as a script name. For example, "intro" resolves to
-        ' currdir\Scripts\intro.sc. If that file is missing, ReadAllText throws.
+        ' currdir\Scripts\intro.sc. A name with no such file adds nothing.
         Dim file As String = e.Data.GetData(DataFormats.Text).ToString()
 
         Dim fileLocation As String = Me.currdir & "\Scripts\" & file & ".sc"
+        If Not IO.File.Exists(fileLocation) Then Exit Sub
         Dim contents As String = System.IO.File.ReadAllText(fileLocation)
         TextBox1.Text = TextBox1.Text & Me.tenter & "/* Script Editor Code */" & Me.tenter & "/* " & file & " */" & Me.tenter & contents
     End Sub
@@ -129,7 +131,7 @@ Public Class codeViewer
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Dim selectedfile As String = OpenFileDialog1.FileName
         ' Every insertion reuses the variable name pic1.
-        TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "pic1 = image.load(" & selectedfile & ")"
+        TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "pic1 = image.load(""" & selectedfile.Replace("\", "\\") & """)"
     End Sub
 
     Private Sub AddSoundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSoundToolStripMenuItem.Click
@@ -137,20 +139,19 @@ Public Class codeViewer
         Dim soundDialog As New OpenFileDialog
         soundDialog.Title = "Add Sound"
         If soundDialog.ShowDialog() = DialogResult.OK Then
-            TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "sound1 = sound.load(" & soundDialog.FileName & ")"
+            TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "sound1 = sound.load(""" & soundDialog.FileName.Replace("\", "\\") & """)"
         End If
     End Sub
 
     Private Sub TextBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter
         ' Unless Effect is set to something other than None, WinForms never raises DragDrop on the
-        ' text box. Move is granted whatever data is dragged.
-        e.Effect = DragDropEffects.Move
+        ' text box. Move is granted only to files or text.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) OrElse e.Data.GetDataPresent(DataFormats.Text) Then e.Effect = DragDropEffects.Move
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' The title prefix "* " marks unsaved edits, and the Contains check keeps it from stacking
-        ' on each keystroke. Setting the text in Load also raises this event, so the marker
-        ' appears as soon as a file is opened.
+        ' on each keystroke. Load clears the marker that setting the opened file's text adds.
         If Me.Text.Contains("*") Then
         Else
             Me.Text = "* " & Me.Text
@@ -176,10 +177,10 @@ Public Class codeViewer
 
     Private Sub AddColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddColorToolStripMenuItem.Click
         Dim mycolordialog1 As New ColorDialog
-        mycolordialog1.ShowDialog()
+        If mycolordialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' The line takes the form name = Color.new(R, G, B). For example, picking R=255, G=128,
         ' B=0 gives "... = Color.new(255, 128, 0)".
-        Dim result As String = mycolordialog1.Color.ToKnownColor.ToString & " = Color.new(" & mycolordialog1.Color.R & ", " & mycolordialog1.Color.G & ", " & mycolordialog1.Color.B & ")"
+        Dim result As String = mycolordialog1.Color.Name & " = Color.new(" & mycolordialog1.Color.R & ", " & mycolordialog1.Color.G & ", " & mycolordialog1.Color.B & ")"
         TextBox1.Text = TextBox1.Text & tenter & result
     End Sub
 End Class

@@ -16,8 +16,8 @@ Public Class compiler
     End Sub
 
     Private Sub ListBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragEnter
-        ' The DragDrop event only fires once an effect other than None is set here.
-        e.Effect = DragDropEffects.Copy
+        ' The DragDrop event only fires once an effect other than None is set here, for files alone.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -68,7 +68,10 @@ Public Class compiler
     Private Sub MakeZip()
         Dim location As String
         Dim BrowseLocation As New FolderBrowserDialog
-        BrowseLocation.ShowDialog()
+        If BrowseLocation.ShowDialog() <> DialogResult.OK Then
+            Clean()
+            Exit Sub
+        End If
         location = BrowseLocation.SelectedPath
         ' The existing game folder is deleted with all its contents only if the user agrees.
         ' Answering No discards the staged files and copies nothing.

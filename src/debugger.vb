@@ -5,17 +5,17 @@ Imports System.IO
 ''' </summary>
 Public Class debugger
     Dim tenter As String = (Chr(13) + Chr(10)).ToString 'new line char
+    Dim myProcess As Process
     Public ReadOnly Property StandardOutput() As StreamReader
         Get
-            Dim myProcess As Process
             With myProcess
-                Dim myStream As StreamReader = .StandardOutput()
+                Return .StandardOutput()
             End With
         End Get
     End Property
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim myprocess As New Process()
+            myProcess = New Process()
             ' The typed text is passed as the argument, so names outside the list work too.
             Dim mystartinfo As New ProcessStartInfo("luaplayer.exe", ComboBox1.Text)
             ' This must be False for RedirectStandardOutput, or Start throws.
@@ -25,9 +25,8 @@ Public Class debugger
             myprocess.Start()
             Dim myStreamReader As StreamReader = myprocess.StandardOutput
             running = True
-            ' Only the first output line is read. ReadLine blocks until the player writes a line
-            ' or closes its output.
-            Dim debugger As String = myStreamReader.ReadLine
+            ' All output is read. ReadToEnd blocks until the player closes its output.
+            Dim debugger As String = myStreamReader.ReadToEnd
             TextBox1.Text = TextBox1.Text + "Started luaplayer on " + myprocess.StartTime + tenter
             TextBox1.Text = TextBox1.Text + debugger + tenter
             ' ExitTime throws until the player has exited.

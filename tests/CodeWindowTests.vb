@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 Public Class CodeWindowTests
     Inherits FormTest
 
@@ -73,6 +75,11 @@ Public Class CodeWindowTests
         IO.File.WriteAllText(Path.Combine(Folder, "Scripts", "intro.sc"), "c = 3")
         Drop(code.TextBox1, DataFormats.Text, "intro")
         Assert.EndsWith(vbCrLf & "/* Script Editor Code */" & vbCrLf & "/* intro */" & vbCrLf & "c = 3", code.TextBox1.Text)
+
+        Dim before As String = code.TextBox1.Text
+        Drop(code.TextBox1, DataFormats.Text, "missing")
+        Drop(code.TextBox1, DataFormats.Bitmap, New Bitmap(1, 1))
+        Assert.Equal(before, code.TextBox1.Text)
     End Sub
 
     <Fact>
@@ -82,13 +89,21 @@ Public Class CodeWindowTests
         Dim sound As String = Path.Combine(Folder, "jump.wav")
         IO.File.WriteAllText(picture, "")
         IO.File.WriteAllText(sound, "")
-        Answer(Choose(picture), Choose(sound), Click("Cancel"), Click("OK"))
+        Dim pickFirstBaseColour As Action(Of Form) =
+            Sub(dialog)
+                Dim colours As Control = dialog.Controls.Cast(Of Control)().Single(Function(c) c.GetType().Name = "BaseColorControl")
+                Dim first As Control = colours.Controls.Cast(Of Control)().Where(Function(c) c.GetType().Name = "SmallColorControl").OrderBy(Function(c) c.Top).ThenBy(Function(c) c.Left).First()
+                GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(first, {EventArgs.Empty})
+                Click("OK")(dialog)
+            End Sub
+        Answer(Choose(picture), Choose(sound), Click("Cancel"), Click("OK"), pickFirstBaseColour)
         code.AddSpriteToolStripMenuItem.PerformClick()
         code.AddSoundToolStripMenuItem.PerformClick()
         code.AddSoundToolStripMenuItem.PerformClick()
         code.AddColorToolStripMenuItem.PerformClick()
+        code.AddColorToolStripMenuItem.PerformClick()
 
-        Assert.Equal(String.Join(vbCrLf, "a = 1", "pic1 = image.load(" & picture & ")",
-                                 "sound1 = sound.load(" & sound & ")", "Black = Color.new(0, 0, 0)"), code.TextBox1.Text)
+        Assert.Equal(String.Join(vbCrLf, "a = 1", "pic1 = image.load(""" & picture & """)", "sound1 = sound.load(""" & sound & """)",
+                                 "Black = Color.new(0, 0, 0)", "ffff8080 = Color.new(255, 128, 128)"), code.TextBox1.Text)
     End Sub
 End Class

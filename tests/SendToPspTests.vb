@@ -41,4 +41,13 @@ Public Class SendToPspTests
         Assert.Equal({Path.Combine(game, "old.lua")}, Directory.GetFileSystemEntries(game))
         Assert.False(Directory.Exists(Path.Combine(Path.GetTempPath(), "LUA Programs")))
     End Sub
+
+    <Fact>
+    Public Sub CancellingThePickerCopiesNothing()
+        Answer(Click("Cancel"))
+        SendAll()
+
+        Assert.False(Directory.Exists(Path.Combine(Path.GetPathRoot(Folder), "PSP")))
+        Assert.False(Directory.Exists(Path.Combine(Path.GetTempPath(), "LUA Programs")))
+    End Sub
 End Class

@@ -14,6 +14,8 @@ Public MustInherit Class FormTest
     Protected Sub New()
         Directory.CreateDirectory(Folder)
         Directory.SetCurrentDirectory(Folder)
+        ' Mono's file dialogs open on the desktop folder and stop on a message when it is missing.
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Folder)
     End Sub
 
     ''' <summary>The program's default form instances, such as Form1.</summary>
@@ -67,8 +69,9 @@ Public MustInherit Class FormTest
 
     ''' <summary>Drops the data on the control, as WinForms does when the user lets go of a drag.</summary>
     Protected Sub Drop(ByVal target As Control, ByVal format As String, ByVal data As Object)
-        Dim args As New DragEventArgs(New DataObject(format, data), 0, 0, 0, DragDropEffects.All, DragDropEffects.Move)
-        GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
+        Dim args As New DragEventArgs(New DataObject(format, data), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragEnter", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
+        If args.Effect <> DragDropEffects.None Then GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
     End Sub
 
     ''' <summary>The colour of the first occurrence of the text in the box.</summary>

@@ -40,7 +40,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub DebugShowsTheFirstLineThePlayerPrints()
+    Public Sub DebugShowsWhatThePlayerPrints()
         IO.File.WriteAllText(Path.Combine(Folder, "start.lua"), "print('hello from lua') io.stdout:flush() for i = 1, 1e7 do end")
         Forms.debugger.Show()
         Forms.debugger.ComboBox1.Text = "start.lua"
@@ -49,7 +49,13 @@ Public Class WindowTests
         Dim lines = Forms.debugger.TextBox1.Lines
         Assert.StartsWith("Started luaplayer on ", lines(0))
         Assert.Equal("hello from lua", lines(1))
-        Assert.StartsWith("luaplayer ended on ", lines(2))
+        Assert.StartsWith("luaplayer ended on ", lines(3))
+        Assert.True(Forms.debugger.StandardOutput.EndOfStream)
+
+        IO.File.WriteAllText(Path.Combine(Folder, "start.lua"), "for i = 1, 20000 do print(i) end error('boom')")
+        Forms.debugger.Button2.PerformClick()
+        Dim text As String = Forms.debugger.TextBox1.Text
+        Assert.True(text.IndexOf("luaplayer ended on ", text.IndexOf("boom")) > 0)
     End Sub
 
     <Fact>
