@@ -3,16 +3,16 @@ Public Class Encryption
         ' ===== ALL CHARACTERS USED !!! SIMPLE ALGO !!! ====================
         Dim i As Integer
         Dim Lng As Integer
-        Dim txt As String
+        Dim charCode As Integer
 
         Lng = Len(Text)
         For i = 1 To Lng
             If (Asc(Mid$(Text, i, 1)) < 128) Then
-                txt = Asc(Mid$(Text, i, 1)) + 128
+                charCode = Asc(Mid$(Text, i, 1)) + 128
             ElseIf (Asc(Mid$(Text, i, 1)) >= 128) Then
-                txt = Asc(Mid$(Text, i, 1)) - 128
+                charCode = Asc(Mid$(Text, i, 1)) - 128
             End If
-            Mid(Text, i, 1) = Chr(txt)
+            Mid(Text, i, 1) = Chr(charCode)
         Next
         Return Text
     End Function

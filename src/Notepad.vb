@@ -15,13 +15,13 @@ Public Class notepad
         TextBox1.AllowDrop = True
         ' These characters mark where one word ends and the next begins for Word descriptors, so a
         ' keyword next to a comma, dot, minus or plus can still match.
-        TextBox1.Seperators.Add(CChar(" "))
-        TextBox1.Seperators.Add(CChar("\"))
-        TextBox1.Seperators.Add(CChar(vbTab))
-        TextBox1.Seperators.Add(CChar(","c))
-        TextBox1.Seperators.Add(CChar("."c))
-        TextBox1.Seperators.Add(CChar("-"c))
-        TextBox1.Seperators.Add(CChar("+"c))
+        TextBox1.Seperators.Add(" "c)
+        TextBox1.Seperators.Add("\"c)
+        TextBox1.Seperators.Add(ControlChars.Tab)
+        TextBox1.Seperators.Add(","c)
+        TextBox1.Seperators.Add("."c)
+        TextBox1.Seperators.Add("-"c)
+        TextBox1.Seperators.Add("+"c)
 
         ' With wrapping off, each Lua line stays on one screen line and long lines scroll
         ' sideways.

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports MANIAC_DLLs.SyntaxHighlightingTextBox
 
 Public Class codeViewer
@@ -12,17 +11,14 @@ Public Class codeViewer
     ''' <summary>
     ''' CRLF is placed before every appended block, so inserted text always starts on a new line.
     ''' </summary>
-    Dim tenter As String = vbCrLf.ToString()
+    Dim newLine As String = vbCrLf
     Private Sub codeViewer_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Dim files() As String
-        files = DirectCast(e.Data.GetData("FileDrop", False), String())
+        files = DirectCast(e.Data.GetData(DataFormats.FileDrop, False), String())
         For i As Integer = 0 To files.Length - 1
             ' Dropped directories fail this check and are skipped without a message.
-            Dim result As Boolean = IO.File.Exists(files(i))
-            If result = True Then
-                TextBox1.Text &= Me.tenter & System.IO.File.ReadAllText(files(i))
-            Else
-
+            If IO.File.Exists(files(i)) Then
+                TextBox1.Text &= Me.newLine & System.IO.File.ReadAllText(files(i))
             End If
         Next
     End Sub
@@ -32,13 +28,13 @@ Public Class codeViewer
         TextBox1.AllowDrop = True
         ' Separators set the word boundaries for Word descriptors. Because "." is one, "math" in
         ' math.floor is still highlighted.
-        TextBox1.Seperators.Add(Chr(32))               '(space)
-        TextBox1.Seperators.Add(Chr(92))               '(\)
-        TextBox1.Seperators.Add(Chr(9))                '(tab)
-        TextBox1.Seperators.Add(Chr(44))               '(,)
-        TextBox1.Seperators.Add(Chr(46))               '(.)
-        TextBox1.Seperators.Add(Chr(45))               '(-)
-        TextBox1.Seperators.Add(Chr(43))               '(+)
+        TextBox1.Seperators.Add(" "c)
+        TextBox1.Seperators.Add("\"c)
+        TextBox1.Seperators.Add(ControlChars.Tab)
+        TextBox1.Seperators.Add(","c)
+        TextBox1.Seperators.Add("."c)
+        TextBox1.Seperators.Add("-"c)
+        TextBox1.Seperators.Add("+"c)
         TextBox1.WordWrap = False
         TextBox1.FilterAutoComplete = False
         ' The designer sets CaseSensitive to False, so keywords match in any case.
@@ -120,7 +116,7 @@ Public Class codeViewer
         Dim fileLocation As String = Me.currdir & "\Scripts\" & file & ".sc"
         If Not IO.File.Exists(fileLocation) Then Exit Sub
         Dim contents As String = System.IO.File.ReadAllText(fileLocation)
-        TextBox1.Text = TextBox1.Text & Me.tenter & "/* Script Editor Code */" & Me.tenter & "/* " & file & " */" & Me.tenter & contents
+        TextBox1.Text = TextBox1.Text & Me.newLine & "/* Script Editor Code */" & Me.newLine & "/* " & file & " */" & Me.newLine & contents
     End Sub
 
     Private Sub AddSpriteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSpriteToolStripMenuItem.Click
@@ -131,7 +127,7 @@ Public Class codeViewer
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Dim selectedfile As String = OpenFileDialog1.FileName
         ' Every insertion reuses the variable name pic1.
-        TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "pic1 = image.load(""" & selectedfile.Replace("\", "\\") & """)"
+        TextBox1.Text = TextBox1.Text & vbCrLf & "pic1 = image.load(""" & selectedfile.Replace("\", "\\") & """)"
     End Sub
 
     Private Sub AddSoundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSoundToolStripMenuItem.Click
@@ -139,7 +135,7 @@ Public Class codeViewer
         Dim soundDialog As New OpenFileDialog
         soundDialog.Title = "Add Sound"
         If soundDialog.ShowDialog() = DialogResult.OK Then
-            TextBox1.Text = TextBox1.Text & vbCrLf.ToString() & "sound1 = sound.load(""" & soundDialog.FileName.Replace("\", "\\") & """)"
+            TextBox1.Text = TextBox1.Text & vbCrLf & "sound1 = sound.load(""" & soundDialog.FileName.Replace("\", "\\") & """)"
         End If
     End Sub
 
@@ -171,7 +167,7 @@ Public Class codeViewer
             Form1.ToolStripStatusLabel1.Text = "Saved " & Me.FileOpen
 
         Catch ex As Exception
-            MsgBox("An error writing to the file has occured! Please ensure you have to correct permission to write to this directory." & Me.tenter & Me.tenter & "Details: " & ex.Message, MsgBoxStyle.Exclamation, "Error!")
+            MsgBox("An error writing to the file has occured! Please ensure you have to correct permission to write to this directory." & Me.newLine & Me.newLine & "Details: " & ex.Message, MsgBoxStyle.Exclamation, "Error!")
         End Try
     End Sub
 
@@ -181,6 +177,6 @@ Public Class codeViewer
         ' The line takes the form name = Color.new(R, G, B). For example, picking R=255, G=128,
         ' B=0 gives "... = Color.new(255, 128, 0)".
         Dim result As String = mycolordialog1.Color.Name & " = Color.new(" & mycolordialog1.Color.R & ", " & mycolordialog1.Color.G & ", " & mycolordialog1.Color.B & ")"
-        TextBox1.Text = TextBox1.Text & tenter & result
+        TextBox1.Text = TextBox1.Text & newLine & result
     End Sub
 End Class

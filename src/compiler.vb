@@ -9,7 +9,7 @@ Public Class compiler
     Private Sub ListBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragDrop
         ' The FileDrop data holds the full path of each dropped item, and each path becomes one
         ' list entry, duplicates included.
-        Dim files As String() = CType(e.Data.GetData("FileDrop", False), String())
+        Dim files As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         For i = 0 To files.Length - 1
             ListBox1.Items.Add(files(i))
         Next
