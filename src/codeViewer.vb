@@ -127,7 +127,7 @@ Public Class codeViewer
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Dim selectedfile As String = OpenFileDialog1.FileName
         ' Every insertion reuses the variable name pic1.
-        TextBox1.Text = TextBox1.Text & vbCrLf & "pic1 = image.load(""" & selectedfile.Replace("\", "\\") & """)"
+        TextBox1.Text = TextBox1.Text & newLine & "pic1 = image.load(""" & selectedfile.Replace("\", "\\") & """)"
     End Sub
 
     Private Sub AddSoundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSoundToolStripMenuItem.Click
@@ -135,7 +135,7 @@ Public Class codeViewer
         Dim soundDialog As New OpenFileDialog
         soundDialog.Title = "Add Sound"
         If soundDialog.ShowDialog() = DialogResult.OK Then
-            TextBox1.Text = TextBox1.Text & vbCrLf & "sound1 = sound.load(""" & soundDialog.FileName.Replace("\", "\\") & """)"
+            TextBox1.Text = TextBox1.Text & newLine & "sound1 = sound.load(""" & soundDialog.FileName.Replace("\", "\\") & """)"
         End If
     End Sub
 
